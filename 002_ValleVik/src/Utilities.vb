@@ -1,0 +1,73 @@
+Module Utilities
+
+    Function NoNull(ByVal anyValue As Object) As Object
+        ' Nothing and DBNull both become Integer 0.
+        NoNull = IIf(Not (IsNothing(anyValue) OrElse IsDBNull(anyValue)), anyValue, 0)
+    End Function
+
+    Function strRight(ByVal sString As String, ByVal iPos As Integer) As String
+
+        strRight = Right(sString, iPos)
+
+    End Function
+
+    Function strLeft(ByVal sString As String, ByVal iPos As Integer) As String
+
+        strLeft = Left(sString, iPos)
+
+    End Function
+
+    Function mm2Inches(ByVal sString As String) As Double
+
+        ' The last three characters are treated as the unit suffix, so "254 mm" gives 254 / 25.4 =
+        ' 10.
+        mm2Inches = CDbl(Left(sString, Len(sString) - 3)) / 25.4
+
+    End Function
+
+    Public Function Frac2Dec(ByVal txtFraction As String) As Double
+        Dim sInt As Integer
+        Dim iInt As Integer
+        Dim iTop As Integer
+        Dim iBottom As Integer
+
+        If InStr(1, txtFraction, " ") Then
+            sInt = InStr(1, txtFraction, " ")
+            iInt = InStr(1, txtFraction, "/")
+
+            iTop = CInt(Mid(txtFraction, sInt + 1, iInt - sInt - 1))
+            ' Stops one character short to drop the trailing unit mark, e.g. 3 1/2" gives 3 + 1/2
+            ' = 3.5.
+            iBottom = CInt(Mid(txtFraction, iInt + 1, Len(txtFraction) - iInt - 1))
+            Frac2Dec = CDbl(Left(txtFraction, sInt - 1)) + iTop / iBottom
+        Else
+
+            ' With no space the text is a whole number plus one unit character, e.g. 12" gives 12.
+            Frac2Dec = CDbl(Left(txtFraction, Len(txtFraction) - 1))
+        End If
+
+    End Function
+
+    Public Function GetRegValue(ByVal sKeyName As String, ByVal sValueName As String) As String
+
+        GetRegValue = My.Computer.Registry.GetValue(sKeyName, sValueName, "NA")
+
+    End Function
+
+    Public Function GetData(ByVal sOptDialog As String)
+
+        Dim iMApp As API2020Interface.IMApp = New APIManaged.MApp
+        Dim iMDoc As API2020Interface.IMDocument = Nothing
+        iMDoc = iMApp.GetActiveDocument
+
+        'MSpecGetData API Specific
+        Dim iMFactory As API2020Interface.IMFactoryClass = iMApp.GetMFactoryClass(API2020Interface.FACTORY_TYPE.FACTORY_TYPE_MSPEC)
+        Dim iMSpecGetData As APIManaged.MSpecGetData = iMFactory.NewSpec(APIManaged.MSpecGetData.GetStaticClassId())
+        iMSpecGetData.SetParam(sOptDialog)
+        ' With no active document the spec is never filled, but its value is still returned.
+        If iMDoc Is Nothing = False Then iMDoc.GetSpec(iMSpecGetData)
+        GetData = iMSpecGetData.GetValue
+
+    End Function
+
+End Module
