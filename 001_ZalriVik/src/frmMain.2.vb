@@ -3,40 +3,68 @@ Imports System.Data.OleDb
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Dim sDoorCode As String
-    Dim sDoorFinish As String
-    Dim sDoorMaterial As String
-    Dim sFEType As String
+    ''' <summary>
+    ''' Opens the order: the 20-20 project object, the design name the host hands the report on
+    ''' the command line ("DesignName=...,..."), the price list, both catalogs' items, then the
+    ''' saved customer data.
+    ''' </summary>
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        strManufCatName(1) = "IXRORIO1215A"
+        strManufCatName(2) = "IXRORIO1215B"
 
-    Dim sDoorHingeType As String
-    Dim sDrawerType As String
-    Dim sDrawerName As String
-    Dim sMaterialSpec As String
-    Dim bAddPaint, bAddGlaze As Boolean
+        ' Excel is treated as installed when its CurVer key exists under HKEY_CLASSES_ROOT.
+        If Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("Excel.Application\CurVer", False) Is Nothing Then
+            btnExport.Enabled = False
+            bExcel = False
+        Else
+            btnExport.Enabled = True
+            bExcel = True
+        End If
 
-    Dim bValidItem, bIsBox, bIsAddOn, bIsModif, bPull As Boolean
+        xObject = CreateObject("xObject.Application")
+        sDesignName = GetData("DesignName", Command())
 
-    Dim sSpecCode As String
-    Dim sManufCode As String
-    Dim sDesc As String
-    Dim sRoom As String
-    Dim sHinge, sFinSide, sNote, sInternalFinSide As String
+        If Utilities.strRight(strCatDBPath, 1) <> "\" Then
+            strCatDBPath = strCatDBPath & "\"
+        End If
+        dbConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source ='" & strCatDBPath & strManufCatName(1) & "\Report\ReportDB.mdb'"
+        dbConn.Open()
 
-    Dim cPreviousPrice As Double
-    Dim cFEPrice As Double
-    Dim cSubTotal As Double
+        daPriceList = New OleDbDataAdapter("SELECT * FROM tblPriceList", dbConn)
+        daPriceList.Fill(rsPriceList, "tblPriceList")
 
-    Dim iPullCount As Integer
-    Dim iDoorCount As Integer
-    Dim iDrawerCount As Integer
-    Dim iRolloutCount As Integer
-    Dim iPieceCredits As Integer
-    Dim iSITTotal As Integer
-    Dim iFSFTotal As Integer
-    Dim iLFTotal As Integer
-    Dim iWeight As Integer
-    Dim iHingeCount As Integer
-    Dim iQty As Integer
+        ' The material spec box is set by GetInfo from the first door it finds.
+        GetInfo(strManufCatName(1))
+        txtDoor1Name.Text = sDoorName
+        txtDoor1Hinge.Text = sDoorHingeName
+        txtDrawer1Guide.Text = sDrawerName
+
+        GetInfo(strManufCatName(2))
+        txtDoor2Name.Text = sDoorName
+        txtDoor2Hinge.Text = sDoorHingeName
+        txtDrawer2Guide.Text = sDrawerName
+
+        daDataAdapter = New OleDbDataAdapter("SELECT * FROM tblSavedData", dbConn)
+        daDataAdapter.Fill(rsRecordSet, "tblSavedData")
+        If rsRecordSet.Tables("tblSavedData").Rows.Count > 0 Then
+            txtPONum.Text = rsRecordSet.Tables("tblSavedData").Rows(0)("PO").ToString
+            txtAccountNum.Text = rsRecordSet.Tables("tblSavedData").Rows(0)("AccNum").ToString
+            txtAccountName.Text = rsRecordSet.Tables("tblSavedData").Rows(0)("AccName").ToString
+            txtShipTo.Text = rsRecordSet.Tables("tblSavedData").Rows(0)("ShipTo").ToString
+            txtBuilder.Text = rsRecordSet.Tables("tblSavedData").Rows(0)("Builder").ToString
+            txtProjectNum.Text = rsRecordSet.Tables("tblSavedData").Rows(0)("ProjectNum").ToString
+            txtSalesPerson.Text = rsRecordSet.Tables("tblSavedData").Rows(0)("SalesPerson").ToString
+            txtEmail.Text = rsRecordSet.Tables("tblSavedData").Rows(0)("Email").ToString
+            txtProject.Text = rsRecordSet.Tables("tblSavedData").Rows(0)("Project").ToString
+            txtLot.Text = rsRecordSet.Tables("tblSavedData").Rows(0)("Lot").ToString
+            sFilePath = rsRecordSet.Tables("tblSavedData").Rows(0)("LastSavePath").ToString
+            If String.IsNullOrEmpty(sFilePath) = True Then
+                sFilePath = Environ("USERPROFILE") & "\My Documents\Dealer 2020 Exports"
+            End If
+        End If
+        rsRecordSet.Clear()
+        daDataAdapter.Dispose()
+    End Sub
 
     ''' <summary>
     ''' Reads the design items for sCat in two passes. The first pass finds the door style; the

@@ -4,11 +4,6 @@ Imports System.Data.SqlClient
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region "Variables"
-    Dim sExportFile As String
-    Dim sDesignName As String
-
-#End Region
 #Region "Write Files"
     ''' <summary>
     ''' Writes one tab-separated line per grid row, then the cabinet count on a final line. An

@@ -25,7 +25,7 @@ Partial Class frmReport
         Me.components = New System.ComponentModel.Container()
         Dim dsItemListDataSet3 As Microsoft.Reporting.WinForms.ReportDataSource = New Microsoft.Reporting.WinForms.ReportDataSource()
         Me.dtItemListBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.dsItemList = New ZalriVik.dsItemList()
+        Me.dsItemList = New dsItemList()
         Me.ReportViewer1 = New Microsoft.Reporting.WinForms.ReportViewer()
         CType(Me.dtItemListBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.dsItemList, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -72,6 +72,6 @@ Partial Class frmReport
 
     End Sub
     Friend WithEvents dtItemListBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents dsItemList As ZalriVik.dsItemList
+    Friend WithEvents dsItemList As dsItemList
     Friend WithEvents ReportViewer1 As Microsoft.Reporting.WinForms.ReportViewer
 End Class

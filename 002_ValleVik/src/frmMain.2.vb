@@ -34,7 +34,7 @@ Partial Public Class frmMain
 
         ' Excel is treated as installed when its CurVer key exists under HKEY_CLASSES_ROOT. Export
         ' is enabled only in that case, and bExcel records the result for later checks.
-        If Registry.ClassesRoot.OpenSubKey("\Excel.Application\CurVer", False) Is Nothing Then
+        If Registry.ClassesRoot.OpenSubKey("Excel.Application\CurVer", False) Is Nothing Then
             btnExport.Enabled = False
             bExcel = False
         Else

@@ -104,7 +104,7 @@ Partial Public Class frmMain
                 sManufCode = GetItem("Item[" & iteration & "]/ManufCode")
 
                 If sMaterialSpec = "VENEER" And Utilities.strLeft(sManufCode, 4) = "FE-F" Then
-                    sMaterialSpec = "FAUX"""
+                    sMaterialSpec = "FAUX"
                 End If
 
                 ' Items with code "-1" or an "FE" prefix never become grid lines.
@@ -211,7 +211,7 @@ Partial Public Class frmMain
                             cPrice = cPrice + rstGet(sDrawerType)
                         End If
 
-                        sCabinet = Trim(rsDataRow.Item(0).Item("Type").ToString)
+                        sCabinet = Trim(rsDataRow(0).Item("Type").ToString)
 
                         Select Case sCabinet
                             Case "CAB"
@@ -338,7 +338,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Function rstGet(ByVal sString As String) As Double
         Dim sTemp As String
-        sTemp = rsDataRow.Item(0).Item(sString).ToString
+        sTemp = rsDataRow(0).Item(sString).ToString
 
         If sTemp = "" Then
             rstGet = 0
