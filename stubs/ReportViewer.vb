@@ -56,6 +56,7 @@ Namespace Global.Microsoft.Reporting.WinForms
             [ReadOnly] = True
             ScrollBars = ScrollBars.Both
             WordWrap = False
+            TabStop = False
             Font = New Font(FontFamily.GenericMonospace, 9)
         End Sub
 

@@ -15,7 +15,7 @@ PD="$ROOT/ProgramData/20-20 Technologies"
 DOCS="$ROOT/User/My Documents"
 
 mkdir -p "$PF/Design/2020Reports/IXRORIO" "$PF/Design/Bin/System" "$PD/2020Reports/IXRORIO" "$PD/Tmp" \
-  "$PD/Design/Config" "$PD/Cat/Common/IXRORIO1215A/Report" "$ROOT/mail" \
+  "$PD/Design/Config" "$PD/Cat/Common/IXRORIO1215A/Report" "$ROOT/mail/new" "$ROOT/mail/cur" "$ROOT/mail/tmp" \
   "$DOCS/Dealer 2020 Exports" "$DOCS/RSI 2020 Exports" "$DOCS/Contoso 2020 Exports"
 cp "$BIN/APIManaged.dll" "$BIN/API2020Interface.dll" "$PF/Design/Bin/System/"
 cp "$HERE/sample/OptDialog.xml" "$PD/2020Reports/IXRORIO/"

@@ -9,6 +9,13 @@ Partial Public Class frmMain
     ''' saved customer data.
     ''' </summary>
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' GetRegValue has told the user of a missing value ("NA"); its exit request came before the
+        ' message loop started, so it is made again here.
+        If str2020Path = "NA" Or strCatDBPath = "NA" Or strDataPath = "NA" Then
+            Application.Exit()
+            Exit Sub
+        End If
+
         strManufCatName(1) = "IXRORIO1215A"
         strManufCatName(2) = "IXRORIO1215B"
 

@@ -147,9 +147,9 @@ Partial Public Class frmMain
             bCancel = True
          End If
          ' Cuts the file name off the chosen path to keep its folder: "C:\Jobs\K1.xlsx" reversed,
-         ' cut after the first "\" and reversed back gives "C:\Jobs".
+         ' cut after the first path separator ("\" on Windows) and reversed back gives "C:\Jobs".
          sFilePath = StrReverse(dlg.FileName)
-         sFilePath = Mid(sFilePath, InStr(sFilePath, "\") + 1, Len(sFilePath))
+         sFilePath = Mid(sFilePath, InStr(sFilePath, IO.Path.DirectorySeparatorChar) + 1, Len(sFilePath))
          sFilePath = StrReverse(sFilePath)
       End If
       If bCancel = False Then

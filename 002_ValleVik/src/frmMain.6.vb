@@ -50,7 +50,7 @@ Partial Public Class frmMain
             ' "C:\Orders\Kitchen1.xlsx" gives "C:\Orders". The folder is remembered as the next
             ' dialog's start folder.
             sFilePath = StrReverse(FPath.FileName)
-            sFilePath = Mid(sFilePath, InStr(sFilePath, "\") + 1, Len(sFilePath))
+            sFilePath = Mid(sFilePath, InStr(sFilePath, IO.Path.DirectorySeparatorChar) + 1, Len(sFilePath))
             sFilePath = StrReverse(sFilePath)
         End If
 
