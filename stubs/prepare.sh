@@ -1,7 +1,8 @@
 #!/bin/bash
 # Stand-in for what a 20-20 design program installation leaves on a machine, for both parts of the
 # order form: the folders the code builds from ProgramFiles, ProgramData and USERPROFILE (all under
-# ROOT), the catalog's Report\ReportDB.mdb (SQLite: ReportDB.sql and the sample prices, made anew),
+# ROOT), the catalog's Report\ReportDB.mdb (SQLite: ReportDB.sql and the sample prices, made once, so
+# the saved order header outlives a restart; delete ROOT to start anew),
 # OptDialog.xml, the remoting file, the API assemblies in Bin\System, the registry values, the
 # Excel-installed key (left out with NO_EXCEL=1), the mail host names mapped to this machine and
 # a local SMTP server (Debian's aiosmtpd) keeping the messages in ROOT/mail.
@@ -20,8 +21,8 @@ mkdir -p "$PF/Design/2020Reports/IXRORIO" "$PF/Design/Bin/System" "$PD/2020Repor
 cp "$BIN/APIManaged.dll" "$BIN/API2020Interface.dll" "$PF/Design/Bin/System/"
 cp "$HERE/sample/OptDialog.xml" "$PD/2020Reports/IXRORIO/"
 cp "$HERE/sample/2020Remote.config" "$PD/Design/Config/"
-rm -f "$PD/Cat/Common/IXRORIO1215A/Report/ReportDB.mdb"
-cat "$HERE/../ReportDB.sql" "$HERE/sample/prices.sql" | sqlite3 "$PD/Cat/Common/IXRORIO1215A/Report/ReportDB.mdb"
+DB="$PD/Cat/Common/IXRORIO1215A/Report/ReportDB.mdb"
+[ -f "$DB" ] || cat "$HERE/../ReportDB.sql" "$HERE/sample/prices.sql" | sqlite3 "$DB"
 
 if [ "${NO_EXCEL:-0}" = 1 ]; then EXCEL='Microsoft.Win32.Registry.ClassesRoot.DeleteSubKeyTree("Excel.Application", false);'
 else EXCEL='Microsoft.Win32.Registry.SetValue(@"HKEY_CLASSES_ROOT\Excel.Application\CurVer", "", "Excel.Application.16");'; fi
