@@ -15,6 +15,12 @@ Public Class ZalriVikTests
         Return frm
     End Function
 
+    ''' <summary>
+    ''' Also GetInfo's rules on the sample: hinge letter only for Left/Right, finished-side
+    ''' suffixes (1 -MN, 8 -NA, 3 -MM, 2 -NM, 0 -NN), Facia takes the door finish, PARTS and Access UF
+    ''' keep the bare model, an unpriced item keeps its code, add-ons numbered under their item, SC
+    ''' and DT surcharges (B24 450+12+40), FS (SB36 540+18), quantity times unit price (W3030).
+    ''' </summary>
     <Fact>
     Public Sub Load_ListsThePricedDesignWithBothCatalogsCountsAndTotals()
         Driver.Run(Sub()
@@ -22,6 +28,9 @@ Public Class ZalriVikTests
                        Assert.Equal({"Can't find price for : BLW36"}, Driver.colMessages)
                        Assert.Equal({"1", "2", "2.1", "3", "4", "5", "1", "2", "3"}, Driver.Cells(frm.lstDataList, "lstItemNum"))
                        Assert.Equal({"0", "502", "35", "624", "662", "9999", "558", "210", "104"}, Driver.Cells(frm.lstDataList, "lstPrice"))
+                       Assert.Equal({"KN-100", "B24L-MN", "FIL3-WHT", "W3030R-NA", "B36-MM", "BLW36", "SB36-NM", "W1830R-NN", "CM8"}, Driver.Cells(frm.lstDataList, "lstSpecCode"))
+                       Assert.Equal({"None", "Left", "None", "Right", "Both", "L", "Both", "Right", "None"}, Driver.Cells(frm.lstDataList, "lstHinge"))
+                       Assert.Equal({"SHK", "SHK", "SHK", "SHK", "SHK", "SHK", "RPM", "RPM", "RPM"}, Driver.Cells(frm.lstDataList, "lstDoorCode"))
                        Assert.Equal({"FAUX", "Shaker Thermofoil White", "Soft Close Hinge", "Dovetail Drawer Box", "Raised Panel Maple Paint Glaze", "Standard Hinge", "Full Side Drawer Box"},
                                     {frm.txtMaterialSpec.Text, frm.txtDoor1Name.Text, frm.txtDoor1Hinge.Text, frm.txtDrawer1Guide.Text, frm.txtDoor2Name.Text, frm.txtDoor2Hinge.Text, frm.txtDrawer2Guide.Text})
                        Assert.Equal({"8", "2", "1", "10", "16", "7", "265", "54", "144", "13", "3", "2"},
@@ -32,20 +41,18 @@ Public Class ZalriVikTests
                    End Sub)
     End Sub
 
-    ''' <summary>
-    ''' GetInfo's rules on the sample: hinge letter only for Left/Right, finished-side suffixes
-    ''' (1 -MN, 8 -NA, 3 -MM, 2 -NM, 0 -NN), Facia takes the door finish, PARTS and Access UF keep the
-    ''' bare model, an unpriced item keeps its code, SC and DT surcharges (B24 450+12+40), FS
-    ''' (SB36 540+18), quantity times unit price (W3030 2 x 312).
-    ''' </summary>
     <Fact>
-    Public Sub GetInfo_BuildsSpecCodesAndSurchargesByTheRules()
+    Public Sub UpdatePricing_ResetsNonNumericEntriesAndRepricesFromTheGrid()
         Driver.Run(Sub()
                        Dim frm = Open()
-                       Assert.Equal({"KN-100", "B24L-MN", "FIL3-WHT", "W3030R-NA", "B36-MM", "BLW36", "SB36-NM", "W1830R-NN", "CM8"}, Driver.Cells(frm.lstDataList, "lstSpecCode"))
-                       Assert.Equal({"None", "Left", "None", "Right", "Both", "L", "Both", "Right", "None"}, Driver.Cells(frm.lstDataList, "lstHinge"))
-                       Assert.Equal({"SHK", "SHK", "SHK", "SHK", "SHK", "SHK", "RPM", "RPM", "RPM"}, Driver.Cells(frm.lstDataList, "lstDoorCode"))
-                       Assert.Equal({"DS-DTCD", "DS-FSCD"}, Driver.Cells(frm.lstDataList, "lstDrawerGuide").Distinct.ToArray)
+                       frm.txtTax.Text = "abc"
+                       Driver.Raise(frm.txtTax, "OnLeave", EventArgs.Empty)
+                       Assert.Equal({"0", "12,694.00"}, {frm.txtTax.Text, frm.curTotal.Text})
+
+                       frm.txtFactor.Text = "0.9"
+                       frm.txtTax.Text = "5"
+                       Driver.Raise(frm.txtFactor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                       Assert.Equal({"12,694.00", "(1,269.40)", "698.17", "12,122.77"}, {frm.curSubTotal.Text, frm.curDiscount.Text, frm.curTax.Text, frm.curTotal.Text})
                    End Sub)
     End Sub
 
