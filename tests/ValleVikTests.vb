@@ -128,7 +128,7 @@ Public Class ValleVikTests
         Assert.Equal({"Kitchen", "1", "B24", "L", "M", "N", "DS-DTCD", "SC", "SHK", "WHT", "RTF"}, colRows(0).Values.Select(Function(o) o & "").ToArray)
         Assert.Equal({"Kitchen", "1", "FIL3", "", "", "", "DS-DTCD", "SC", "SHK", "WHT", "RTF"}, colRows(1).Values.Select(Function(o) o & "").ToArray)
         Assert.Equal({"Island", "1", "SB36", "", "N", "M", "DS-FSCD", "STD", "RPM", "CRM", "RTF"}, colRows(6).Values.Select(Function(o) o & "").ToArray)
-        Assert.Equal("0", CStr(colRows(9)("A")))
+        Assert.Equal("7", CStr(colRows(9)("A")))
     End Sub
 
     <Fact>
@@ -182,6 +182,7 @@ Public Class ValleVikTests
         Assert.Contains("Account Name    : Builder Supply", sMail)
         Assert.Contains("Door Details    : Shaker Thermofoil White & Raised Panel Maple Paint Glaze", sMail)
         Assert.Contains("Door Count      : 8", sMail)
+        Assert.Contains("Box Count       : 7", sMail)
         Assert.Contains("name=" & sAttachment, sMail)
         Assert.False(File.Exists(If(bExcel, Path.Combine(Driver.sRoot, "ProgramData/20-20 Technologies/2020Reports/IXRORIO", sAttachment), Path.Combine(Driver.sDocs, "Dealer 2020 Exports", sAttachment))))
     End Sub

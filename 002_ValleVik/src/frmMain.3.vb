@@ -290,6 +290,7 @@ Partial Public Class frmMain
                             iDrawerCount = iDrawerCount + rstGet("Drawers")
                             iRolloutCount = iRolloutCount + rstGet("Rollouts")
                             iShipCredits = iShipCredits + rstGet("SHIP_CR")
+                            iCabCount = iCabCount + rstGet("SHIP_CR")
                             iPieceCredits = iPieceCredits + rstGet("Piece_CR")
                             iSITTotal = iSITTotal + rstGet("SIT")
                             iHingeCount = iHingeCount + rstGet("HINGES")
