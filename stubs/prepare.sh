@@ -5,7 +5,7 @@
 # the saved order header outlives a restart; delete ROOT to start anew),
 # OptDialog.xml, the remoting file, the API assemblies in Bin\System, the registry values, the
 # Excel-installed key (left out with NO_EXCEL=1), the mail host names mapped to this machine and
-# a local SMTP server (Debian's aiosmtpd) keeping the messages in ROOT/mail.
+# a local SMTP server (smtp.py) keeping the messages in ROOT/mail.
 # Usage: prepare.sh ROOT BINDIR   (BINDIR holds APIManaged.dll and API2020Interface.dll)
 set -e
 ROOT=$1
@@ -34,6 +34,11 @@ $EXCEL"
 
 grep -q "mail.orderdesk.example" /etc/hosts || echo "127.0.0.1 mail.orderdesk.example mail.sender.example" >> /etc/hosts
 if ! (exec 3<>/dev/tcp/127.0.0.1/587) 2>/dev/null; then
-  setsid /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:587 -c aiosmtpd.handlers.Mailbox "$ROOT/mail" </dev/null >"$ROOT/smtp.log" 2>&1 &
-  sleep 1
+  # The server's certificate names both mail hosts (its own O, so that cert-sync files it under a
+  # name of its own), and Mono's store (of this user) trusts it.
+  [ -f "$ROOT/smtp.pem" ] || openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=mail.sender.example/O=Local mail $(date +%s%N)" \
+    -addext "subjectAltName=DNS:mail.sender.example,DNS:mail.orderdesk.example" -keyout "$ROOT/smtp.key" -out "$ROOT/smtp.pem" 2>/dev/null
+  cert-sync --quiet --user "$ROOT/smtp.pem"
+  setsid /usr/bin/python3 "$HERE/smtp.py" "$ROOT/mail" "$ROOT/smtp.pem" "$ROOT/smtp.key" </dev/null >"$ROOT/smtp.log" 2>&1 &
+  sleep 2
 fi

@@ -68,8 +68,9 @@ Public Module Driver
                                  Next
                              End Sub)
         oThread.SetApartmentState(ApartmentState.STA)
+        oThread.IsBackground = True
         oThread.Start()
-        oThread.Join()
+        If Not oThread.Join(120000) Then Throw New TimeoutException("The program did not come back within two minutes.")
         If oError IsNot Nothing Then Throw New Exception(oError.Message, oError)
     End Sub
 

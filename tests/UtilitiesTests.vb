@@ -6,6 +6,7 @@ Public Class UtilitiesTests
         Assert.Equal(0.375, ZalriVik.Utilities.Frac2Dec("3/8"""))
         Assert.Equal(24.0, ZalriVik.Utilities.Frac2Dec("24"""))
         Assert.Equal(3.5, ValleVik.Utilities.Frac2Dec("3 1/2"""))
+        Assert.Equal(0.75, ValleVik.Utilities.Frac2Dec("3/4"""))
         Assert.Equal(12.0, ValleVik.Utilities.Frac2Dec("12"""))
     End Sub
 

@@ -19,7 +19,7 @@ Public Class ValleVikTests
                        Assert.Equal({"Can't find price for : BLW36"}, Driver.colMessages)
                        Assert.Equal({"1", "1.1", "2", "3", "3", "4", "4", "5", "6"}, Driver.Cells(frm.lstDataList, "lstItemNum"))
                        Assert.Equal({"B24L-MN", "FIL3-WHT", "W3030R-NA", "B36-MM", "BLW36", "KN-100", "SB36-NM", "W1830R-NN", "CM8"}, Driver.Cells(frm.lstDataList, "lstSpecCode"))
-                       Assert.Equal({"502", "35", "312", "662", "9999", "4", "560", "210", "52"}, Driver.Cells(frm.lstDataList, "lstPrice"))
+                       Assert.Equal({"502", "35", "312", "662", "9999", "28", "560", "210", "52"}, Driver.Cells(frm.lstDataList, "lstPrice"))
                        Assert.Equal({"Left", "-", "Right", "Both", "Both", "", "Right", "None", "None"}, Driver.Cells(frm.lstDataList, "lstFE"))
                        Assert.Equal("RTF", frm.txtMaterialSpec.Text)
                        Assert.Equal({"Shaker Thermofoil White", "Soft Close Hinge", "Dovetail Drawer Box", "Raised Panel Maple Paint Glaze", "Standard Hinge", "Full Side Drawer Box"},
@@ -27,9 +27,21 @@ Public Class ValleVikTests
                        Assert.Equal({"8", "2", "1", "10", "16", "7", "265", "54", "240", "13", "3", "2"},
                                     {frm.txtDoorCount.Text, frm.txtDrawerCount.Text, frm.txtRollouts.Text, frm.txtKnobs.Text, frm.txtHinge.Text, frm.txtDelivery.Text,
                                      frm.txtWeight.Text, frm.txtCube.Text, frm.txtLineal.Text, frm.txtPC.Text, frm.txtSIT.Text, frm.txtFSF.Text})
-                       Assert.Equal({"12,336.00", "(0.00)", "8", "986.88", "13,322.88"}, {frm.curSubTotal.Text, frm.curDiscount.Text, frm.txtTax.Text, frm.curTax.Text, frm.curTotal.Text})
+                       Assert.Equal({"12,360.00", "(0.00)", "8", "988.80", "13,348.80"}, {frm.curSubTotal.Text, frm.curDiscount.Text, frm.txtTax.Text, frm.curTax.Text, frm.curTotal.Text})
                        Assert.Equal("C:\Designs\Kitchen1.kit", frm.txtFileName.Text)
                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Load_KnobMissingFromThePriceListIsToldAndListedAtThePlaceholderPrice()
+        Dim sDesign As String = Path.Combine(Driver.sRoot, "unpriced-knob.xml")
+        File.WriteAllText(sDesign, File.ReadAllText(Path.Combine(Driver.sRepo, "stubs/sample/Kitchen1.xml")).Replace("<Code>KN-100</Code>", "<Code>KN-999</Code>"))
+        Driver.Run(Sub()
+                       Dim frm = Open()
+                       Assert.Equal({"Can't find price for : BLW36", "Can't find price for : KN-999"}, Driver.colMessages)
+                       Assert.Equal("9999", CStr(frm.lstDataList.Rows(5).Cells("lstPrice").Value))
+                       Assert.Equal("22,331.00", frm.curSubTotal.Text)
+                   End Sub, sDesign:=sDesign)
     End Sub
 
     <Fact>
@@ -51,13 +63,13 @@ Public Class ValleVikTests
                        frm.txtFactor.Text = "abc"
                        frm.curFreight.Text = "x"
                        Driver.Raise(frm.txtFactor, "OnLeave", EventArgs.Empty)
-                       Assert.Equal({"0", "0.00", "(12,336.00)"}, {frm.txtFactor.Text, frm.curFreight.Text, frm.curDiscount.Text})
+                       Assert.Equal({"0", "0.00", "(12,360.00)"}, {frm.txtFactor.Text, frm.curFreight.Text, frm.curDiscount.Text})
 
                        frm.txtFactor.Text = "0.9"
                        frm.txtTax.Text = "5"
                        frm.curFreight.Text = "100"
                        Driver.Raise(frm.curFreight, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-                       Assert.Equal({"(1,233.60)", "678.48", "100.00", "11,880.88"}, {frm.curDiscount.Text, frm.curTax.Text, frm.curFreight.Text, frm.curTotal.Text})
+                       Assert.Equal({"(1,236.00)", "556.20", "100.00", "11,780.20"}, {frm.curDiscount.Text, frm.curTax.Text, frm.curFreight.Text, frm.curTotal.Text})
                    End Sub)
     End Sub
 
@@ -68,12 +80,12 @@ Public Class ValleVikTests
         Driver.Run(Sub()
                        Dim frm = Open()
                        Driver.ClickCell(frm.lstDataList, "lstFE", 0)
-                       Assert.Equal({"B24L-MN", "502", "Left", "12,336.00"}, {frm.lstDataList.Rows(0).Cells("lstSpecCode").Value, CStr(frm.lstDataList.Rows(0).Cells("lstPrice").Value), frm.lstDataList.Rows(0).Cells("lstFE").Value, frm.curSubTotal.Text})
+                       Assert.Equal({"B24L-MN", "502", "Left", "12,360.00"}, {frm.lstDataList.Rows(0).Cells("lstSpecCode").Value, CStr(frm.lstDataList.Rows(0).Cells("lstPrice").Value), frm.lstDataList.Rows(0).Cells("lstFE").Value, frm.curSubTotal.Text})
 
                        ' WD door with paint and glaze: base RPM 520 + 2 matching sides x 1.5 x FE-WD 40 + GLAZEPNT 50
                        sAnswer = "OK"
                        Driver.ClickCell(frm.lstDataList, "lstFE", 0)
-                       Assert.Equal({"B24L-MM", "690", "Both", "12,524.00"}, {frm.lstDataList.Rows(0).Cells("lstSpecCode").Value, CStr(frm.lstDataList.Rows(0).Cells("lstPrice").Value), frm.lstDataList.Rows(0).Cells("lstFE").Value, frm.curSubTotal.Text})
+                       Assert.Equal({"B24L-MM", "690", "Both", "12,548.00"}, {frm.lstDataList.Rows(0).Cells("lstSpecCode").Value, CStr(frm.lstDataList.Rows(0).Cells("lstPrice").Value), frm.lstDataList.Rows(0).Cells("lstFE").Value, frm.curSubTotal.Text})
                        Assert.Equal({"Matching", "Raw Side", "Matching", "Raw Side"}, colSides)
 
                        Driver.ClickCell(frm.lstDataList, "lstFE", 1)
@@ -107,7 +119,7 @@ Public Class ValleVikTests
         Assert.Contains("PO: P-100" & vbCrLf, sReport)
         Assert.Contains("AccName: Builder Supply", sReport)
         Assert.Contains("Door2: Raised Panel Maple Paint Glaze", sReport)
-        Assert.Contains("Total: 13,322.88", sReport)
+        Assert.Contains("Total: 13,348.80", sReport)
         Assert.Contains(vbTab & "2" & vbTab & "2" & vbTab & "W3030R-NA" & vbTab & "Wall 30 x 30" & vbTab & "R" & vbTab & "R" & vbTab & "156" & vbTab & "312" & vbTab, sReport)
         Assert.Contains(vbTab & "1.1" & vbTab & "1" & vbTab & "FIL3-WHT" & vbTab, sReport)
         Assert.Equal(9, sReport.Split({vbCrLf}, StringSplitOptions.None).Count(Function(sLine) sLine.StartsWith(vbTab)))
@@ -115,14 +127,14 @@ Public Class ValleVikTests
 
     <Fact>
     Public Sub Export_WritesTheGridAsXlsxRowsAToKThenTheBoxCount()
-        Dim sFile As String = Path.Combine(Driver.sDocs, "Contoso 2020 Exports/Kitchen1.xlsx")
+        Dim sFile As String = Path.Combine(Driver.sDocs, "Contoso 2020 Exports/Chosen.xlsx")
         File.Delete(sFile)
         Driver.Run(Sub()
                        Dim frm = Open()
                        Assert.True(frm.btnExport.Enabled)
                        frm.btnExport.PerformClick()
                    End Sub,
-                   Sub(oForm) Driver.SaveAs(oForm, Path.Combine(Driver.sDocs, "Contoso 2020 Exports/Chosen.xlsx")))
+                   Sub(oForm) Driver.SaveAs(oForm, sFile))
         Dim colRows = MiniExcel.Query(sFile).Cast(Of IDictionary(Of String, Object)).ToList
         Assert.Equal(10, colRows.Count)
         Assert.Equal({"Kitchen", "1", "B24", "L", "M", "N", "DS-DTCD", "SC", "SHK", "WHT", "RTF"}, colRows(0).Values.Select(Function(o) o & "").ToArray)
@@ -148,9 +160,9 @@ Public Class ValleVikTests
     End Sub
 
     <Theory>
-    <InlineData(True, "Kitchen1.xlsx")>
-    <InlineData(False, "Kitchen1.txt")>
-    Public Sub Send_MailsTheOrderFileWithTheSummaryAndDeletesIt(ByVal bExcel As Boolean, ByVal sAttachment As String)
+    <InlineData(True, "Kitchen1.xlsx", False)>
+    <InlineData(False, "Kitchen1.txt", True)>
+    Public Sub Send_MailsTheOrderFileWithTheSummaryAndDeletesIt(ByVal bExcel As Boolean, ByVal sAttachment As String, ByVal bCloseBox As Boolean)
         Dim iMails As Integer = Driver.Mails.Length
         Dim sResult As String = ""
         Driver.SetExcel(bExcel)
@@ -169,7 +181,7 @@ Public Class ValleVikTests
                            Dim frmSend = TryCast(oForm, ValleVik.frmSending)
                            If frmSend Is Nothing OrElse Not frmSend.btnOK.Visible Then Return
                            sResult = frmSend.lblAction.Text
-                           frmSend.btnOK.PerformClick()
+                           If bCloseBox Then frmSend.Close() Else frmSend.btnOK.PerformClick()
                        End Sub)
         Finally
             Driver.SetExcel(True)
@@ -178,7 +190,7 @@ Public Class ValleVikTests
         Assert.Equal(iMails + 1, Driver.Mails.Length)
         Dim sMail As String = Driver.Mails.Last
         Assert.Contains("20-20 Order (V10), PO#: P-7", sMail)
-        Assert.Contains("Net Price     $ : 13,322.88", sMail)
+        Assert.Contains("Net Price     $ : 13,348.80", sMail)
         Assert.Contains("Account Name    : Builder Supply", sMail)
         Assert.Contains("Door Details    : Shaker Thermofoil White & Raised Panel Maple Paint Glaze", sMail)
         Assert.Contains("Door Count      : 8", sMail)

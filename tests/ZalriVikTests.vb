@@ -52,7 +52,7 @@ Public Class ZalriVikTests
                        frm.txtFactor.Text = "0.9"
                        frm.txtTax.Text = "5"
                        Driver.Raise(frm.txtFactor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-                       Assert.Equal({"12,694.00", "(1,269.40)", "698.17", "12,122.77"}, {frm.curSubTotal.Text, frm.curDiscount.Text, frm.curTax.Text, frm.curTotal.Text})
+                       Assert.Equal({"12,694.00", "(1,269.40)", "571.23", "11,995.83"}, {frm.curSubTotal.Text, frm.curDiscount.Text, frm.curTax.Text, frm.curTotal.Text})
                    End Sub)
     End Sub
 
@@ -72,6 +72,25 @@ Public Class ZalriVikTests
         Finally
             oKey.SetValue("TmpPath", sTmpPath)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Load_HingeAndDrawerItemsAfterTheCabinetsStillPriceEveryCabinet()
+        Dim sDesign As String = Path.Combine(Driver.sRoot, "late-hinge.xml")
+        Dim xDesign As New Xml.XmlDocument
+        Dim xCatalog As Xml.XmlNode
+        xDesign.Load(Path.Combine(Driver.sRepo, "stubs/sample/Kitchen1.xml"))
+        xCatalog = xDesign.SelectSingleNode("/Project/Design/Catalog[1]")
+        For Each xFeature As Xml.XmlNode In xCatalog.SelectNodes("FeatureSet/Feature[Code='8830000' or Code='8840000']")
+            xCatalog.AppendChild(xDesign.CreateElement("Item")).InnerXml = "<ManufCode>" & xFeature.SelectSingleNode("Option/Code").InnerText & "</ManufCode><Class>" & Left(xFeature("Code").InnerText, 3) & "</Class>"
+            xFeature.ParentNode.RemoveChild(xFeature)
+        Next
+        xDesign.Save(sDesign)
+        Driver.Run(Sub()
+                       Dim frm = Open()
+                       Assert.Equal({"0", "502", "35", "624", "662", "9999", "558", "210", "104"}, Driver.Cells(frm.lstDataList, "lstPrice"))
+                       Assert.Equal("SC", frm.lstDataList.Rows(1).Cells("lstDoorHinge").Value)
+                   End Sub, sDesign:=sDesign)
     End Sub
 
     <Fact>
@@ -155,13 +174,13 @@ Public Class ZalriVikTests
 
     <Fact>
     Public Sub Export_WritesTheGridAsXlsxRowsAToKThenTheBoxCount()
-        Dim sFile As String = Path.Combine(Driver.sDocs, "Dealer 2020 Exports/Kitchen1.xlsx")
+        Dim sFile As String = Path.Combine(Driver.sDocs, "Dealer 2020 Exports/Chosen.xlsx")
         File.Delete(sFile)
         Driver.Run(Sub()
                        Dim frm = Open()
                        frm.btnExport.PerformClick()
                    End Sub,
-                   Sub(oForm) Driver.SaveAs(oForm, Path.Combine(Driver.sDocs, "Dealer 2020 Exports/Chosen.xlsx")))
+                   Sub(oForm) Driver.SaveAs(oForm, sFile))
         Dim colRows = MiniExcel.Query(sFile).Cast(Of IDictionary(Of String, Object)).ToList
         Assert.Equal(10, colRows.Count)
         Assert.Equal({"Kitchen", "1", "B24", "L", "M", "N", "DS-DTCD", "SC", "SHK", "WHT", "F"}, colRows(1).Values.Select(Function(o) o & "").ToArray)
@@ -187,9 +206,9 @@ Public Class ZalriVikTests
     End Sub
 
     <Theory>
-    <InlineData(True, "Kitchen1.xlsx")>
-    <InlineData(False, "Kitchen1.txt")>
-    Public Sub Send_MailsTheOrderFileWithTheSummaryAndDeletesIt(ByVal bExcel As Boolean, ByVal sAttachment As String)
+    <InlineData(True, "Kitchen1.xlsx", False)>
+    <InlineData(False, "Kitchen1.txt", True)>
+    Public Sub Send_MailsTheOrderFileWithTheSummaryAndDeletesIt(ByVal bExcel As Boolean, ByVal sAttachment As String, ByVal bCloseBox As Boolean)
         Dim iMails As Integer = Driver.Mails.Length
         Dim sResult As String = ""
         Driver.SetExcel(bExcel)
@@ -207,7 +226,7 @@ Public Class ZalriVikTests
                            Dim frmSend = TryCast(oForm, ZalriVik.frmSending)
                            If frmSend Is Nothing OrElse Not frmSend.btnOK.Visible Then Return
                            sResult = frmSend.lblAction.Text
-                           frmSend.btnOK.PerformClick()
+                           If bCloseBox Then frmSend.Close() Else frmSend.btnOK.PerformClick()
                        End Sub)
         Finally
             Driver.SetExcel(True)

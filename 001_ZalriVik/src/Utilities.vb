@@ -89,8 +89,9 @@ Module Utilities
   Public Function GetRegValue(ByVal sKeyName As String, ByVal sValueName As String) As String
       Dim sResult As String
 
-      ' "NA" marks a missing value, so a stored value of "NA" is treated as missing too.
-      sResult = My.Computer.Registry.GetValue(sKeyName, sValueName, "NA")
+      ' "NA" marks a missing value, so a stored value of "NA" is treated as missing too. A missing
+      ' key gives Nothing rather than the default, and is missing as well.
+      sResult = If(My.Computer.Registry.GetValue(sKeyName, sValueName, "NA"), "NA")
 
       If sResult = "NA" Then
           MsgBox("Cannot read registy value: " & vbNewLine & vbNewLine & _

@@ -74,9 +74,9 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Reads the design items for sCat in two passes. The first pass finds the door style; the
-    ''' second prices and lists every orderable item. Totals are form-level fields that are added to
-    ''' here, not reset.
+    ''' Reads the design items for sCat in two passes. The first pass finds the door style and the
+    ''' hinge and drawer types; the second prices and lists every orderable item. Totals are
+    ''' form-level fields that are added to here, not reset.
     ''' </summary>
     Private Sub GetInfo(ByVal sCat As String)
         Dim myItem As Object
@@ -109,8 +109,12 @@ Partial Public Class frmMain
         myItem = xDesExt.GetItemInfoByIndex(iCnt)
 
         Do While Not IsNothing(myItem)
-            ' Only the first door item counts, because the loop exits on it.
-            If myItem.Cabcode = "8810000" Then
+            ' The hinge and drawer types are found here, so their surcharges apply to every item
+            ' wherever they stand in index order.
+            If myItem.Cabcode = "8830000" Then sDoorHingeType = myItem.Manufcode
+            If myItem.Cabcode = "8840000" Then sDrawerType = myItem.Manufcode
+            ' Only the first door item counts.
+            If myItem.Cabcode = "8810000" And sDoorCode = "" Then
                 sDoorName = myItem.Description
                 sTemp = myItem.UserCode
                 ' UserCode is read as code/finish.material. For example, "ABC/WHT.TH" gives code
@@ -136,7 +140,6 @@ Partial Public Class frmMain
                 Else
                     sFEType = "FE-FAUX"
                 End If
-                Exit Do
             End If
             iCnt += 1
             myItem = xDesExt.GetItemInfoByIndex(iCnt)
@@ -145,8 +148,7 @@ Partial Public Class frmMain
         If sDoorCode = "" Then
             sDoorCode = "XXTH"
         End If
-        ' Hinge and drawer items set sDoorHingeType and sDrawerType during this pass. Their
-        ' surcharges apply only to items that come after them in index order.
+        ' Hinge and drawer items set their names during this pass.
         iCnt = 1
         myItem = xDesExt.GetItemInfoByIndex(iCnt)
         Do While Not IsNothing(myItem)
@@ -371,7 +373,8 @@ Partial Public Class frmMain
             Case "TH"
                 sMaterialSpec = "RTF"
             Case "WG"
-                sMaterialSpec = IIf(sDoorMaterial = "RTF", "RTF", "VENEER - (V)")
+                ' RTF when the door name made the material spec RTF (Thermofoil, Wood Grain).
+                sMaterialSpec = IIf(txtMaterialSpec.Text = "RTF", "RTF", "VENEER - (V)")
             Case "WD"
                 ' WD is veneer only when the door name contained Glaze.
                 sMaterialSpec = IIf(sFEType = "FE-MTCH", "VENEER - (V)", "FAUX - (F)")

@@ -95,8 +95,9 @@ Partial Public Class frmMain
         curDiscount.Text = Format(CDbl(curSubTotal.Text) * (1 - CDbl(txtFactor.Text)), "(###,##0.00)")
         ' The tax rate is entered as a percent, so 8 on a taxable amount of 1,000.00 gives 80.00.
         ' The subtotal is read back from its rounded text, so every amount here uses the
-        ' two-decimal value.
-        curTax.Text = Format(CDbl(txtTax.Text) / 100 * (CDbl(curSubTotal.Text) - CDbl(curDiscount.Text) - CDbl(curAdj.Text)), "###,##0.00")
+        ' two-decimal value. CDbl reads the parenthesized discount as negative, so the taxable
+        ' amount is the subtotal less the discount plus the adjustment, as in the total.
+        curTax.Text = Format(CDbl(txtTax.Text) / 100 * (CDbl(curSubTotal.Text) + CDbl(curDiscount.Text) + CDbl(curAdj.Text)), "###,##0.00")
         curFreight.Text = Format(CDbl(curFreight.Text), "###,##0.00")
         curAdj.Text = Format(CDbl(curAdj.Text), "###,##0.00")
         curTotal.Text = Format(CDbl(curSubTotal.Text) + CDbl(curDiscount.Text) + CDbl(curAdj.Text) + CDbl(curTax.Text) + CDbl(curFreight.Text), "###,##0.00")

@@ -65,7 +65,10 @@ Partial Public Class frmMain
          Dim email As New Net.Mail.MailMessage("orders@orderdesk.example", "customerservice@supplier.example", "20-20 Order (V15), PO#: " + txtPONum.Text, sBody)
          Dim postedFile As New Net.Mail.Attachment(sExportFile)
          smtp.UseDefaultCredentials = False
-         smtp.Credentials = New Net.NetworkCredential("orders@orderdesk.example", "YOUR_SMTP_PASSWORD")
+         ' The account's password is a setting of ZalriVik.exe.config (SmtpPassword), and the login
+         ' and the order travel over TLS.
+         smtp.Credentials = New Net.NetworkCredential("orders@orderdesk.example", System.Configuration.ConfigurationManager.AppSettings("SmtpPassword"))
+         smtp.EnableSsl = True
          email.Bcc.Add("archive@orderdesk.example")
          email.Attachments.Add(postedFile)
          ' The express flag also puts the request line at the top of the body.
@@ -100,13 +103,14 @@ Partial Public Class frmMain
          End If
 
          frmSending.btnOK.Visible = True
-         ' Pumps messages until OK is pressed; the main form stays disabled, so only the sending
-         ' window takes input meanwhile.
-         While frmSending.DialogResult <> Windows.Forms.DialogResult.OK
+         ' Pumps messages until OK is pressed or the window is closed another way, sleeping between
+         ' checks; the main form stays disabled, so only the sending window takes input meanwhile.
+         While frmSending.DialogResult <> Windows.Forms.DialogResult.OK And frmSending.Visible
             Application.DoEvents()
             If Not frmSending.Focused Then
                frmSending.btnOK.Focus()
             End If
+            Threading.Thread.Sleep(10)
          End While
          frmSending.Dispose()
          Me.Enabled = True
@@ -137,6 +141,7 @@ Partial Public Class frmMain
 #Region "Writes Excel output file"
    Private Sub WriteXLS(ByVal bAsk As Boolean)
       Dim bCancel As Boolean = False
+      Dim sSaveFile As String = ""
       If bAsk = True Then
          Dim dlg As New SaveFileDialog
          dlg.Filter = "Excel Spreadsheet|*.xlsx"
@@ -145,12 +150,15 @@ Partial Public Class frmMain
          dlg.FileName = sDesignName + ".xlsx"
          If dlg.ShowDialog = Windows.Forms.DialogResult.Cancel Then
             bCancel = True
+         Else
+            ' Cuts the file name off the chosen path to keep its folder: "C:\Jobs\K1.xlsx" reversed,
+            ' cut after the first path separator ("\" on Windows) and reversed back gives "C:\Jobs".
+            ' The workbook is saved under the chosen name.
+            sSaveFile = dlg.FileName
+            sFilePath = StrReverse(dlg.FileName)
+            sFilePath = Mid(sFilePath, InStr(sFilePath, IO.Path.DirectorySeparatorChar) + 1, Len(sFilePath))
+            sFilePath = StrReverse(sFilePath)
          End If
-         ' Cuts the file name off the chosen path to keep its folder: "C:\Jobs\K1.xlsx" reversed,
-         ' cut after the first path separator ("\" on Windows) and reversed back gives "C:\Jobs".
-         sFilePath = StrReverse(dlg.FileName)
-         sFilePath = Mid(sFilePath, InStr(sFilePath, IO.Path.DirectorySeparatorChar) + 1, Len(sFilePath))
-         sFilePath = StrReverse(sFilePath)
       End If
       If bCancel = False Then
          Dim xlsx As Object : xlsx = CreateObject("Excel.Application")
@@ -248,11 +256,12 @@ Partial Public Class frmMain
          sDocPath = ShellObj("mydocuments")
          ShellObj = Nothing
 
-         ' A ".kit" design name loses its extension, so "Smith.kit" becomes "Smith.xlsx".
+         ' Asked, the file is the one chosen in the dialog. Otherwise a ".kit" design name loses its
+         ' extension, so "Smith.kit" becomes "Smith.xlsx".
          If Utilities.strRight(sDesignName, 4) = ".kit" Then
 
             If bAsk = True Then
-               sExportFile = sFilePath + "\" + Utilities.strLeft(sDesignName, Len(sDesignName) - 4) + ".xlsx"
+               sExportFile = sSaveFile
             Else
                ' Without a dialog the file goes to "Dealer 2020 Exports" under My Documents, and
                ' this is the path the send routine attaches.
@@ -260,7 +269,7 @@ Partial Public Class frmMain
             End If
          Else
             If bAsk = True Then
-               sExportFile = sFilePath + "\" + sDesignName + ".xlsx"
+               sExportFile = sSaveFile
             Else
                sExportFile = sDocPath + "\Dealer 2020 Exports\" + sDesignName + ".xlsx"
             End If

@@ -40,6 +40,11 @@ Module Utilities
             ' = 3.5.
             iBottom = CInt(Mid(txtFraction, iInt + 1, Len(txtFraction) - iInt - 1))
             Frac2Dec = CDbl(Left(txtFraction, sInt - 1)) + iTop / iBottom
+        ElseIf InStr(1, txtFraction, "/") Then
+
+            ' A plain fraction plus one unit character, e.g. 3/4" gives 0.75.
+            iInt = InStr(1, txtFraction, "/")
+            Frac2Dec = CInt(Left(txtFraction, iInt - 1)) / CInt(Mid(txtFraction, iInt + 1, Len(txtFraction) - iInt - 1))
         Else
 
             ' With no space the text is a whole number plus one unit character, e.g. 12" gives 12.
@@ -50,7 +55,8 @@ Module Utilities
 
     Public Function GetRegValue(ByVal sKeyName As String, ByVal sValueName As String) As String
 
-        GetRegValue = My.Computer.Registry.GetValue(sKeyName, sValueName, "NA")
+        ' A missing key gives Nothing rather than the default, and reads "NA" as a missing value does.
+        GetRegValue = If(My.Computer.Registry.GetValue(sKeyName, sValueName, "NA"), "NA")
 
     End Function
 

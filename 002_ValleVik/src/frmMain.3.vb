@@ -120,6 +120,14 @@ Partial Public Class frmMain
                     ' filter literal.
                     rsDataRow = rsPriceList.Tables("tblPriceList").Select("MODEL = '" & sManufCode.Replace("'", "''") & "'")
 
+                    ' GetItem returns "" for a missing node, and converting "" to a number throws,
+                    ' so each item needs a Quantity.
+                    sRoom = GetItem("Item[" & iteration & "]/Var[@ID=-40]/Value")
+                    iQty = CType(GetItem("Item[" & iteration & "]/Quantity"), Integer)
+                    sHinge = GetItem("Item[" & iteration & "]/Hinge")
+                    sDesc = GetItem("Item[" & iteration & "]/Description")
+                    sNote = GetItem("Item[" & iteration & "]/Note")
+
                     ' With no price row there is nothing for rstGet to read, so this line adds
                     ' 9999 to the subtotal but nothing to the counts.
                     If rsDataRow.Count = 0 Then
@@ -136,15 +144,9 @@ Partial Public Class frmMain
                         cSubTotal = cSubTotal + cPrice
                     Else
 
-                        sRoom = GetItem("Item[" & iteration & "]/Var[@ID=-40]/Value")
-                        ' GetItem returns "" for a missing node, and converting "" to a number
-                        ' throws, so each priced item needs a Quantity and a Var 815 value.
-                        iQty = CType(GetItem("Item[" & iteration & "]/Quantity"), Integer)
-                        cPrice = CType(GetItem("Item[" & iteration & "]/PriceQuantity[2]/Value"), Double)
-                        sHinge = GetItem("Item[" & iteration & "]/Hinge")
+                        ' Each priced item needs a Var 815 value, which CDbl converts below.
+                        cPrice = Val(GetItem("Item[" & iteration & "]/PriceQuantity[2]/Value"))
                         sFinSide = GetItem("Item[" & iteration & "]/Var[@ID=549]/Value")
-                        sDesc = GetItem("Item[" & iteration & "]/Description")
-                        sNote = GetItem("Item[" & iteration & "]/Note")
 
                         cPrice = CDbl(GetItem("Item[" & iteration & "]/Var[@ID=815]/Value"))
 
@@ -306,9 +308,16 @@ Partial Public Class frmMain
             If bPull Then
                 rsDataRow = rsPriceList.Tables("tblPriceList").Select("MODEL = '" & sPullCode.Replace("'", "''") & "'")
 
-                cPrice = rstGet("XXTH")
+                ' The knob line is the unit price times the knob count. A knob missing from the
+                ' price list is told and listed at the placeholder price, as an item is.
+                If rsDataRow.Count = 0 Then
+                    MsgBox("Can't find price for : " & sPullCode, MsgBoxStyle.Critical, "Message")
+                    cPrice = 9999
+                Else
+                    cPrice = rstGet("XXTH") * iPullCount
+                End If
                 cSubTotal = cSubTotal + cPrice
-                lstDataList.Rows.Add(iItem + 1, iPullCount, sPullCode, sPullCode, sPullDesc, "", "", cPrice * iQty, "", sRoom, "0", "", "", sDoorCode, sDoorFinish)
+                lstDataList.Rows.Add(iItem + 1, iPullCount, sPullCode, sPullCode, sPullDesc, "", "", cPrice, "", sRoom, "0", "", "", sDoorCode, sDoorFinish)
 
 
             End If

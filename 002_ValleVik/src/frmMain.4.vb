@@ -211,8 +211,9 @@ Partial Public Class frmMain
         ' 1,000.00 with a factor of 0.9 gives 100.00 in parentheses. A blank factor becomes 0,
         ' which makes the discount the whole subtotal.
         curDiscount.Text = Format(CDbl(curSubTotal.Text) * (1 - CDbl(txtFactor.Text)), "(###,##0.00)")
-        ' txtTax is a percentage, so 8 means 8%.
-        curTax.Text = Format((CDbl(txtTax.Text) / 100) * (CDbl(curSubTotal.Text) - CDbl(curDiscount.Text) - CDbl(curAdj.Text)), "###,##0.00")
+        ' txtTax is a percentage, so 8 means 8%. CDbl reads the parenthesized discount as negative,
+        ' so the tax base is the subtotal less the discount plus the adjustment, as in the total.
+        curTax.Text = Format((CDbl(txtTax.Text) / 100) * (CDbl(curSubTotal.Text) + CDbl(curDiscount.Text) + CDbl(curAdj.Text)), "###,##0.00")
         curTotal.Text = Format(CDbl(curSubTotal.Text) + CDbl(curDiscount.Text) + CDbl(curAdj.Text) + CDbl(curTax.Text) + CDbl(curFreight.Text), "###,##0.00")
         ' Freight and adjustment are reformatted after the total has read them, so typed entries
         ' show two decimals.

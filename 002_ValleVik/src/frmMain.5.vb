@@ -318,7 +318,10 @@ Partial Public Class frmMain
             sStatusText = ""
 
             SMTPServer.UseDefaultCredentials = False
-            SMTPServer.Credentials = New System.Net.NetworkCredential("orders@sender.example", "SMTP_PASSWORD")
+            ' The account's password is a setting of ValleVik.exe.config (SmtpPassword), and the
+            ' login and the order travel over TLS.
+            SMTPServer.Credentials = New System.Net.NetworkCredential("orders@sender.example", System.Configuration.ConfigurationManager.AppSettings("SmtpPassword"))
+            SMTPServer.EnableSsl = True
             newMail.Attachments.Add(attachLoc)
 
             ' Express orders get both the banner and high mail priority.
@@ -350,12 +353,14 @@ Partial Public Class frmMain
             frmSending.btnOK.Visible = True
 
             'focus on window
-            Do Until frmSending.DialogResult = Windows.Forms.DialogResult.OK
+            ' The wait ends on OK or when the window is closed another way, and sleeps between
+            ' message checks instead of spinning.
+            Do Until frmSending.DialogResult = Windows.Forms.DialogResult.OK Or Not frmSending.Visible
                 Application.DoEvents()
                 If frmSending.Focused = False Then
                     frmSending.btnOK.Focus()
                 End If
-
+                Threading.Thread.Sleep(10)
             Loop
 
             frmSending.Hide()

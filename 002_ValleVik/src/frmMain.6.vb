@@ -32,6 +32,7 @@ Partial Public Class frmMain
     Private Sub WriteXLS(ByVal bAsk As Boolean)
 
         Dim StrMaterialSpec As String
+        Dim sSaveFile As String = ""
         Dim bSaveCancel As Boolean = False
         Dim oExcel, oBook, oSheet
 
@@ -44,14 +45,15 @@ Partial Public Class frmMain
 
             If FPath.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 bSaveCancel = True
+            Else
+                ' Cut the file name off the chosen path to keep only its folder, e.g.
+                ' "C:\Orders\Kitchen1.xlsx" gives "C:\Orders". The folder is remembered as the next
+                ' dialog's start folder, and the workbook is saved under the chosen name.
+                sSaveFile = FPath.FileName
+                sFilePath = StrReverse(FPath.FileName)
+                sFilePath = Mid(sFilePath, InStr(sFilePath, IO.Path.DirectorySeparatorChar) + 1, Len(sFilePath))
+                sFilePath = StrReverse(sFilePath)
             End If
-
-            ' Cut the file name off the chosen path to keep only its folder, e.g.
-            ' "C:\Orders\Kitchen1.xlsx" gives "C:\Orders". The folder is remembered as the next
-            ' dialog's start folder.
-            sFilePath = StrReverse(FPath.FileName)
-            sFilePath = Mid(sFilePath, InStr(sFilePath, IO.Path.DirectorySeparatorChar) + 1, Len(sFilePath))
-            sFilePath = StrReverse(sFilePath)
         End If
 
         If bSaveCancel = False Then
@@ -167,11 +169,12 @@ Partial Public Class frmMain
             str_mydocs = WshShell("mydocuments")
             WshShell = Nothing
 
-            ' A ".kit" design name has its extension replaced, e.g. "Kitchen1.kit" becomes
-            ' "Kitchen1.xlsx". Any other name has ".xlsx" appended.
+            ' Asked, the file is the one chosen in the dialog. Otherwise a ".kit" design name has
+            ' its extension replaced, e.g. "Kitchen1.kit" becomes "Kitchen1.xlsx", and any other
+            ' name has ".xlsx" appended.
             If Utilities.strRight(sDesignName, 4) = ".kit" Then
                 If bAsk = True Then
-                    sExportFile = sFilePath & "\" & Utilities.strLeft(sDesignName, Len(sDesignName) - 4) & ".xlsx"
+                    sExportFile = sSaveFile
                 Else
                     ' Without a prompt, the file goes to a fixed subfolder of My Documents. That
                     ' folder must already exist for SaveAs to succeed.
@@ -179,7 +182,7 @@ Partial Public Class frmMain
                 End If
             Else
                 If bAsk = True Then
-                    sExportFile = sFilePath & "\" & sDesignName & ".xlsx"
+                    sExportFile = sSaveFile
                 Else
                     sExportFile = str_mydocs & "\Contoso 2020 Exports\" & sDesignName & ".xlsx"
                 End If
