@@ -12,7 +12,7 @@ Partial Public Class frmMain
     Dim xObject As Object
 
 
-    Private Sub cmdClose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
+    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
 
         ' The table keeps a single row, because everything is deleted before the current details
         ' are inserted.

@@ -73,15 +73,14 @@ Partial Public Class frmMain
          email.Attachments.Add(postedFile)
          ' The express flag also puts the request line at the top of the body.
          email.Priority = IIf(chkExpress.CheckState = CheckState.Checked, Net.Mail.MailPriority.High, Net.Mail.MailPriority.Normal)
-         Dim bSenderror As Boolean = True
+         Dim bSent As Boolean = True
 
          Try
             frmSending.lblAction.Text = "Sending file..."
             smtp.Send(email)
          Catch ex As Exception
-            ' bSenderror means success here; clearing it makes the status text below report the
-            ' failure.
-            bSenderror = False
+            ' Cleared on failure, so the status text below reports it.
+            bSent = False
             MsgBox("Error sending order." + vbNewLine + vbNewLine + _
                    "[Message]: " + ex.ToString)
          End Try
@@ -95,7 +94,7 @@ Partial Public Class frmMain
          ' local copy remains in the exports folder.
          File.Delete(sExportFile)
 
-         If bSenderror = True Then
+         If bSent = True Then
             frmSending.lblAction.Text = "The file send successfully." + vbNewLine + _
             "A confirmation email will be sent to : " + txtEmail.Text
          Else

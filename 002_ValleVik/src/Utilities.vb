@@ -26,25 +26,25 @@ Module Utilities
     End Function
 
     Public Function Frac2Dec(ByVal txtFraction As String) As Double
-        Dim sInt As Integer
-        Dim iInt As Integer
+        Dim iSpace As Integer
+        Dim iSlash As Integer
         Dim iTop As Integer
         Dim iBottom As Integer
 
         If InStr(1, txtFraction, " ") Then
-            sInt = InStr(1, txtFraction, " ")
-            iInt = InStr(1, txtFraction, "/")
+            iSpace = InStr(1, txtFraction, " ")
+            iSlash = InStr(1, txtFraction, "/")
 
-            iTop = CInt(Mid(txtFraction, sInt + 1, iInt - sInt - 1))
+            iTop = CInt(Mid(txtFraction, iSpace + 1, iSlash - iSpace - 1))
             ' Stops one character short to drop the trailing unit mark, e.g. 3 1/2" gives 3 + 1/2
             ' = 3.5.
-            iBottom = CInt(Mid(txtFraction, iInt + 1, Len(txtFraction) - iInt - 1))
-            Frac2Dec = CDbl(Left(txtFraction, sInt - 1)) + iTop / iBottom
+            iBottom = CInt(Mid(txtFraction, iSlash + 1, Len(txtFraction) - iSlash - 1))
+            Frac2Dec = CDbl(Left(txtFraction, iSpace - 1)) + iTop / iBottom
         ElseIf InStr(1, txtFraction, "/") Then
 
             ' A plain fraction plus one unit character, e.g. 3/4" gives 0.75.
-            iInt = InStr(1, txtFraction, "/")
-            Frac2Dec = CInt(Left(txtFraction, iInt - 1)) / CInt(Mid(txtFraction, iInt + 1, Len(txtFraction) - iInt - 1))
+            iSlash = InStr(1, txtFraction, "/")
+            Frac2Dec = CInt(Left(txtFraction, iSlash - 1)) / CInt(Mid(txtFraction, iSlash + 1, Len(txtFraction) - iSlash - 1))
         Else
 
             ' With no space the text is a whole number plus one unit character, e.g. 12" gives 12.

@@ -37,20 +37,20 @@ Partial Public Class frmMain
         Dim oExcel, oBook, oSheet
 
         If bAsk = True Then
-            Dim FPath As New SaveFileDialog
-            FPath.Filter = "Excel Spreadsheet|*.xlsx"
-            FPath.Title = "Save as"
-            FPath.InitialDirectory = sFilePath
-            FPath.FileName = Replace(sDesignName, ".kit", ".xlsx")
+            Dim dlg As New SaveFileDialog
+            dlg.Filter = "Excel Spreadsheet|*.xlsx"
+            dlg.Title = "Save as"
+            dlg.InitialDirectory = sFilePath
+            dlg.FileName = Replace(sDesignName, ".kit", ".xlsx")
 
-            If FPath.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            If dlg.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 bSaveCancel = True
             Else
                 ' Cut the file name off the chosen path to keep only its folder, e.g.
                 ' "C:\Orders\Kitchen1.xlsx" gives "C:\Orders". The folder is remembered as the next
                 ' dialog's start folder, and the workbook is saved under the chosen name.
-                sSaveFile = FPath.FileName
-                sFilePath = StrReverse(FPath.FileName)
+                sSaveFile = dlg.FileName
+                sFilePath = StrReverse(dlg.FileName)
                 sFilePath = Mid(sFilePath, InStr(sFilePath, IO.Path.DirectorySeparatorChar) + 1, Len(sFilePath))
                 sFilePath = StrReverse(sFilePath)
             End If

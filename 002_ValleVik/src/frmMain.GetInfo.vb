@@ -8,14 +8,14 @@ Partial Public Class frmMain
 
     Sub GetInfo(ByVal sCat As String)
         Dim iteration As Integer
-        Dim NodeCollection As XmlNodeList
+        Dim CatalogNodes As XmlNodeList
         Dim NodeItem As XmlNode
 
-        NodeCollection = CType(xXMLData.SelectNodes("/Project/Design/Catalog"), XmlNodeList)
+        CatalogNodes = CType(xXMLData.SelectNodes("/Project/Design/Catalog"), XmlNodeList)
         iCatID = 0
         iItemCount = 0
 
-        For iteration = 1 To NodeCollection.Count
+        For iteration = 1 To CatalogNodes.Count
             NodeItem = xXMLData.SelectSingleNode("/Project/Design/Catalog[" & iteration & "]/Identification/ShortName")
             ' The loop does not stop at a match, so the last catalog with this short name wins.
             ' Every catalog needs an Identification/ShortName node, or this line throws.
@@ -25,11 +25,11 @@ Partial Public Class frmMain
             End If
         Next
 
-        Dim NodeCollection2 As XmlNodeList
+        Dim FeatureNodes As XmlNodeList
         Dim sNodeName As String
 
-        NodeCollection2 = CType(xXMLData.SelectNodes("/Project/Design/Catalog[" & iCatID & "]/FeatureSet/Feature"), XmlNodeList)
-        Log("[Style Count]: " & NodeCollection2.Count)
+        FeatureNodes = CType(xXMLData.SelectNodes("/Project/Design/Catalog[" & iCatID & "]/FeatureSet/Feature"), XmlNodeList)
+        Log("[Style Count]: " & FeatureNodes.Count)
 
 
         ' With no matching catalog iCatID stays 0; XPath positions start at 1, so Catalog[0]
@@ -38,7 +38,7 @@ Partial Public Class frmMain
             ' This is reset so a knob feature from an earlier call does not add a pull line here.
             bPull = False
 
-            For iteration = 1 To NodeCollection2.Count
+            For iteration = 1 To FeatureNodes.Count
                 sNodeName = "/Project/Design/Catalog[" & iCatID & "]/FeatureSet/Feature[" & iteration & "]"
                 xCodeNode = xXMLData.SelectSingleNode(sNodeName & "/Code")
                 Log("[FEATURE NODE PATH]: " & sNodeName)
@@ -96,8 +96,8 @@ Partial Public Class frmMain
 
             ' This default applies only when no door feature set a code.
             If sDoorCode = "" Then sDoorCode = "XXTH"
-            Dim sCabinet As String
-            Dim sCode As String
+            Dim sCabinetType As String
+            Dim sClass As String
 
             For iteration = 1 To iItemCount
 
@@ -213,9 +213,9 @@ Partial Public Class frmMain
                             cPrice = cPrice + rstGet(sDrawerType)
                         End If
 
-                        sCabinet = Trim(rsDataRow(0).Item("Type").ToString)
+                        sCabinetType = Trim(rsDataRow(0).Item("Type").ToString)
 
-                        Select Case sCabinet
+                        Select Case sCabinetType
                             Case "CAB"
 
                             Case "Access", "Facia"
@@ -228,10 +228,10 @@ Partial Public Class frmMain
 
                         End Select
 
-                        sCode = GetItem("Item[" & iteration & "]/Class")
+                        sClass = GetItem("Item[" & iteration & "]/Class")
                         ' Only classes 821-823 are filtered, and those only when EOType is "4";
                         ' every other class keeps the True set at the start of the item.
-                        Select Case sCode
+                        Select Case sClass
                             Case 821
                                 If GetItem("Item[" & iteration & "]/EOType") = "4" Then
                                     bValidItem = True
@@ -448,7 +448,7 @@ Partial Public Class frmMain
 
 
 
-    Private Sub cmdClose_Click_1(sender As Object, e As EventArgs) Handles cmdClose.Click
+    Private Sub cmdClose_Click(sender As Object, e As EventArgs) Handles cmdClose.Click
         ' The table keeps only one saved header, so it is emptied before the insert.
         dbComm = New OleDbCommand("DELETE * FROM tblSavedData", dbConn)
         dbComm.ExecuteNonQuery()

@@ -10,12 +10,12 @@ Partial Public Class frmMain
     ''' that file with an order summary, then deletes it and waits for OK.
     ''' </summary>
     Private Sub btnSend_Click(sender As System.Object, e As System.EventArgs) Handles btnSend.Click
-        Dim sDoorSize As String = ""
+        Dim sCabinetSpec As String = ""
         Dim sHingeSide As String
         Dim sFESide As String
         Dim sLeftFE As String
         Dim sRightFE As String
-        Dim sDesc As String = ""
+        Dim sDFinish As String = ""
         Dim iRun As Integer
         Dim sMatSpec As String = ""
 
@@ -85,11 +85,11 @@ Partial Public Class frmMain
                 Do Until iRun > lstDataList.RowCount
 
 
-                    sDoorSize = lstDataList.Rows(iRun - 1).Cells("lstSpecCode").Value.ToString
+                    sCabinetSpec = lstDataList.Rows(iRun - 1).Cells("lstSpecCode").Value.ToString
                     sManufCode = lstDataList.Rows(iRun - 1).Cells("lstManufCode").Value.ToString
 
 
-                    frmSending.lblAction.Text = "Adding..." & sDoorSize
+                    frmSending.lblAction.Text = "Adding..." & sCabinetSpec
                     ' Only box rows get hinge and finished-end letters. Other rows leave columns D
                     ' to F blank.
                     If lstDataList.Rows(iRun - 1).Cells("isBox").Value = True Then
@@ -105,34 +105,34 @@ Partial Public Class frmMain
                         Select Case lstDataList.Rows(iRun - 1).Cells("lstFE").Value.ToString
                             Case "Right"
                                 ' The finished-end letters come from the end of the spec code: the
-                                ' last character for the left end, the one before it for the
-                                ' right. For "ABCD", left is "D" and right is "C". Mid needs a
+                                ' last character for the right end, the one before it for the
+                                ' left. For "ABCD", right is "D" and left is "C". Mid needs a
                                 ' start of at least 1, so "Right" needs one character and "Left"
                                 ' or "Both" need two.
-                                sLeftFE = Mid(sDoorSize, Len(sDoorSize), 1)
-                                sRightFE = "N"
+                                sRightFE = Mid(sCabinetSpec, Len(sCabinetSpec), 1)
+                                sLeftFE = "N"
                             Case "Left"
-                                sRightFE = Mid(sDoorSize, (Len(sDoorSize) - 1), 1)
-                                sLeftFE = "N"
-                            Case "Both"
-                                sLeftFE = Mid(sDoorSize, Len(sDoorSize), 1)
-                                sRightFE = Mid(sDoorSize, (Len(sDoorSize) - 1), 1)
-                            Case Else
-                                sLeftFE = "N"
+                                sLeftFE = Mid(sCabinetSpec, (Len(sCabinetSpec) - 1), 1)
                                 sRightFE = "N"
+                            Case "Both"
+                                sRightFE = Mid(sCabinetSpec, Len(sCabinetSpec), 1)
+                                sLeftFE = Mid(sCabinetSpec, (Len(sCabinetSpec) - 1), 1)
+                            Case Else
+                                sRightFE = "N"
+                                sLeftFE = "N"
                         End Select
                     Else
-                        sDoorSize = lstDataList.Rows(iRun - 1).Cells("lstmanufCode").Value.ToString
+                        sCabinetSpec = lstDataList.Rows(iRun - 1).Cells("lstmanufCode").Value.ToString
                         sHingeSide = ""
-                        sLeftFE = ""
                         sRightFE = ""
+                        sLeftFE = ""
                     End If
 
-                    sDesc = lstDataList.Rows(iRun - 1).Cells("lstDoorFinish").Value.ToString
+                    sDFinish = lstDataList.Rows(iRun - 1).Cells("lstDoorFinish").Value.ToString
                     ' A leading apostrophe makes Excel keep a numeric finish as text, so "007"
                     ' stays "007" instead of becoming 7. The text export writes the value as is.
-                    If IsNumeric(sDesc) = True Then
-                        sDesc = "'" & sDesc
+                    If IsNumeric(sDFinish) = True Then
+                        sDFinish = "'" & sDFinish
                     End If
                     xlSheet.Cells(iRun, "A") = lstDataList.Rows(iRun - 1).Cells("lstRoom").Value.ToString
                     xlSheet.Cells(iRun, "B") = lstDataList.Rows(iRun - 1).Cells("lstQty").Value.ToString
@@ -140,12 +140,12 @@ Partial Public Class frmMain
                     xlSheet.Cells(iRun, "C") = sManufCode
 
                     xlSheet.Cells(iRun, "D") = sHingeSide
-                    xlSheet.Cells(iRun, "E") = sRightFE
-                    xlSheet.Cells(iRun, "F") = sLeftFE
+                    xlSheet.Cells(iRun, "E") = sLeftFE
+                    xlSheet.Cells(iRun, "F") = sRightFE
                     xlSheet.Cells(iRun, "G") = lstDataList.Rows(iRun - 1).Cells("lstDrawerGuide").Value.ToString
                     xlSheet.Cells(iRun, "H") = lstDataList.Rows(iRun - 1).Cells("lstDoorHinge").Value.ToString
                     xlSheet.Cells(iRun, "I") = lstDataList.Rows(iRun - 1).Cells("lstDoorName").Value.ToString
-                    xlSheet.Cells(iRun, "J") = sDesc
+                    xlSheet.Cells(iRun, "J") = sDFinish
                     xlSheet.Cells(iRun, "K") = sMatSpec
 
                     iRun = iRun + 1
@@ -206,10 +206,10 @@ Partial Public Class frmMain
 
                 'add body data
                 Do Until iRun > lstDataList.RowCount
-                    sDoorSize = lstDataList.Rows(iRun - 1).Cells("lstSpecCode").Value.ToString
+                    sCabinetSpec = lstDataList.Rows(iRun - 1).Cells("lstSpecCode").Value.ToString
                     sManufCode = lstDataList.Rows(iRun - 1).Cells("lstManufCode").Value.ToString
 
-                    frmSending.lblAction.Text = "Adding..." & sDoorSize
+                    frmSending.lblAction.Text = "Adding..." & sCabinetSpec
 
                     If lstDataList.Rows(iRun - 1).Cells("isBox").Value = True Then
                         Select Case lstDataList.Rows(iRun - 1).Cells("lstHinge").Value.ToString
@@ -223,40 +223,40 @@ Partial Public Class frmMain
 
                         Select Case lstDataList.Rows(iRun - 1).Cells("lstFE").Value.ToString
                             Case "Right"
-                                sLeftFE = Mid(sDoorSize, Len(sDoorSize), 1)
-                                sRightFE = "N"
+                                sRightFE = Mid(sCabinetSpec, Len(sCabinetSpec), 1)
+                                sLeftFE = "N"
                             Case "Left"
-                                sRightFE = Mid(sDoorSize, (Len(sDoorSize) - 1), 1)
-                                sLeftFE = "N"
-                            Case "Both"
-                                sLeftFE = Mid(sDoorSize, Len(sDoorSize), 1)
-                                sRightFE = Mid(sDoorSize, (Len(sDoorSize) - 1), 1)
-                            Case Else
-                                sLeftFE = "N"
+                                sLeftFE = Mid(sCabinetSpec, (Len(sCabinetSpec) - 1), 1)
                                 sRightFE = "N"
+                            Case "Both"
+                                sRightFE = Mid(sCabinetSpec, Len(sCabinetSpec), 1)
+                                sLeftFE = Mid(sCabinetSpec, (Len(sCabinetSpec) - 1), 1)
+                            Case Else
+                                sRightFE = "N"
+                                sLeftFE = "N"
                         End Select
                     Else
                         'I think we are going to leave the size as is for drawer fronts, it's the only way to tell them
-                        sDoorSize = lstDataList.Rows(iRun - 1).Cells("lstmanufCode").Value.ToString
+                        sCabinetSpec = lstDataList.Rows(iRun - 1).Cells("lstmanufCode").Value.ToString
                         sHingeSide = ""
-                        sLeftFE = ""
                         sRightFE = ""
+                        sLeftFE = ""
 
                     End If
 
-                    sDesc = lstDataList.Rows(iRun - 1).Cells("lstDoorFinish").Value.ToString
+                    sDFinish = lstDataList.Rows(iRun - 1).Cells("lstDoorFinish").Value.ToString
 
                     swMatExport.Write(lstDataList.Rows(iRun - 1).Cells("lstRoom").Value.ToString & vbTab)
                     swMatExport.Write(lstDataList.Rows(iRun - 1).Cells("lstQty").Value.ToString & vbTab)
                     swMatExport.Write(sManufCode & vbTab)
                     swMatExport.Write(sHingeSide & vbTab)
-                    swMatExport.Write(sRightFE & vbTab)
                     swMatExport.Write(sLeftFE & vbTab)
+                    swMatExport.Write(sRightFE & vbTab)
 
                     swMatExport.Write(lstDataList.Rows(iRun - 1).Cells("lstDrawerGuide").Value.ToString & vbTab)
                     swMatExport.Write(lstDataList.Rows(iRun - 1).Cells("lstDoorHinge").Value.ToString & vbTab)
                     swMatExport.Write(lstDataList.Rows(iRun - 1).Cells("lstDoorName").Value.ToString & vbTab)
-                    swMatExport.Write(sDesc & vbTab)
+                    swMatExport.Write(sDFinish & vbTab)
                     ' Eleven fields in the same order as Excel columns A to K. WriteLine ends the
                     ' row.
                     swMatExport.WriteLine(sMatSpec)
