@@ -100,7 +100,6 @@ Partial Public Class frmMain
         sDrawerType = ""
         sDoorHingeName = ""
         sDoorHingeType = ""
-        sDrawerType = ""
         sDrawerName = ""
         bPull = False
 

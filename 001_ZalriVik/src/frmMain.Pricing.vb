@@ -249,7 +249,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub txtFactor_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFactor.Enter
-        txtFactor.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(150, Byte), Integer))
+        txtFactor.BackColor = Color.FromArgb(255, 250, 150)
         txtFactor.SelectAll()
     End Sub
 
@@ -267,7 +267,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub curAdj_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles curAdj.Enter
-        curAdj.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(150, Byte), Integer))
+        curAdj.BackColor = Color.FromArgb(255, 250, 150)
         curAdj.SelectAll()
     End Sub
 
@@ -283,7 +283,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub txtTax_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTax.Enter
-        txtTax.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(150, Byte), Integer))
+        txtTax.BackColor = Color.FromArgb(255, 250, 150)
         txtTax.SelectAll()
     End Sub
 
@@ -299,7 +299,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub curFreight_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles curFreight.Enter
-        curFreight.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(150, Byte), Integer))
+        curFreight.BackColor = Color.FromArgb(255, 250, 150)
         curFreight.SelectAll()
     End Sub
 

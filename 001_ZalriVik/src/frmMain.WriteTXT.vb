@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Data.SqlClient
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,5 @@
 Imports System.Data.OleDb
 Imports System.Xml
-Imports System.Security.Principal
 Imports System.IO
 
 Partial Public Class frmMain
@@ -11,7 +10,7 @@ Partial Public Class frmMain
         Dim CatalogNodes As XmlNodeList
         Dim NodeItem As XmlNode
 
-        CatalogNodes = CType(xXMLData.SelectNodes("/Project/Design/Catalog"), XmlNodeList)
+        CatalogNodes = xXMLData.SelectNodes("/Project/Design/Catalog")
         iCatID = 0
         iItemCount = 0
 
@@ -19,7 +18,7 @@ Partial Public Class frmMain
             NodeItem = xXMLData.SelectSingleNode("/Project/Design/Catalog[" & iteration & "]/Identification/ShortName")
             ' The loop does not stop at a match, so the last catalog with this short name wins.
             ' Every catalog needs an Identification/ShortName node, or this line throws.
-            If NodeItem.InnerText.ToString = sCat Then
+            If NodeItem.InnerText = sCat Then
                 iCatID = iteration
                 iItemCount = xXMLData.SelectNodes("/Project/Design/Catalog[" & iteration & "]/Item").Count
             End If
@@ -28,7 +27,7 @@ Partial Public Class frmMain
         Dim FeatureNodes As XmlNodeList
         Dim sNodeName As String
 
-        FeatureNodes = CType(xXMLData.SelectNodes("/Project/Design/Catalog[" & iCatID & "]/FeatureSet/Feature"), XmlNodeList)
+        FeatureNodes = xXMLData.SelectNodes("/Project/Design/Catalog[" & iCatID & "]/FeatureSet/Feature")
         Log("[Style Count]: " & FeatureNodes.Count)
 
 
@@ -42,12 +41,12 @@ Partial Public Class frmMain
                 sNodeName = "/Project/Design/Catalog[" & iCatID & "]/FeatureSet/Feature[" & iteration & "]"
                 xCodeNode = xXMLData.SelectSingleNode(sNodeName & "/Code")
                 Log("[FEATURE NODE PATH]: " & sNodeName)
-                Log("[Style Code Node]: " & xCodeNode.InnerText.ToString)
-                Select Case xCodeNode.InnerText.ToString
+                Log("[Style Code Node]: " & xCodeNode.InnerText)
+                Select Case xCodeNode.InnerText
                     Case "8810000"
-                        sDoorName = xXMLData.SelectSingleNode(sNodeName & "/Option/Description").InnerText.ToString
+                        sDoorName = xXMLData.SelectSingleNode(sNodeName & "/Option/Description").InnerText
 
-                        sTemp = xXMLData.SelectSingleNode(sNodeName & "/Option/Code").InnerText.ToString
+                        sTemp = xXMLData.SelectSingleNode(sNodeName & "/Option/Code").InnerText
                         sDoorCode = Mid(sTemp, 1, InStr(sTemp, "/") - 1)
                         sDoorMaterial = Mid(sTemp, InStr(sTemp, ".") + 1, Len(sTemp) - InStr(sTemp, "."))
                         ' The option code must hold a "/" then a "." in that order. For
@@ -79,17 +78,17 @@ Partial Public Class frmMain
                         End If
 
                     Case "8830000" 'hinge type
-                        sDoorHingeType = xXMLData.SelectSingleNode(sNodeName & "/Option/Code").InnerText.ToString
-                        sDoorHingeName = xXMLData.SelectSingleNode(sNodeName & "/Option/Description").InnerText.ToString
+                        sDoorHingeType = xXMLData.SelectSingleNode(sNodeName & "/Option/Code").InnerText
+                        sDoorHingeName = xXMLData.SelectSingleNode(sNodeName & "/Option/Description").InnerText
 
                     Case "8840000" 'drawer box type
-                        sDrawerType = xXMLData.SelectSingleNode(sNodeName & "/Option/Code").InnerText.ToString
-                        sDrawerName = xXMLData.SelectSingleNode(sNodeName & "/Option/Description").InnerText.ToString
+                        sDrawerType = xXMLData.SelectSingleNode(sNodeName & "/Option/Code").InnerText
+                        sDrawerName = xXMLData.SelectSingleNode(sNodeName & "/Option/Description").InnerText
 
                     Case "8250000" 'knobs
                         bPull = True
-                        sPullCode = xXMLData.SelectSingleNode(sNodeName & "/Option/Code").InnerText.ToString
-                        sPullDesc = xXMLData.SelectSingleNode(sNodeName & "/Option/Description").InnerText.ToString
+                        sPullCode = xXMLData.SelectSingleNode(sNodeName & "/Option/Code").InnerText
+                        sPullDesc = xXMLData.SelectSingleNode(sNodeName & "/Option/Description").InnerText
 
                 End Select
             Next
@@ -196,7 +195,7 @@ Partial Public Class frmMain
                             ' gives "MN".
                             sInternalFinSide = strRight(sSpecCode, 2)
 
-                            iLFTotal = iLFTotal + mm2Inches(GetItem("Item[" & iteration & "]/Var[@ID=0]/Value").ToString)
+                            iLFTotal = iLFTotal + mm2Inches(GetItem("Item[" & iteration & "]/Var[@ID=0]/Value"))
                         Else
                             sInternalFinSide = ""
                             cFEPrice = 0
@@ -356,8 +355,6 @@ Partial Public Class frmMain
             rstGet = CType(sTemp, Double)
         End If
 
-        rstGet = rstGet
-
     End Function
 
 
@@ -379,8 +376,8 @@ Partial Public Class frmMain
         GetFECode = "N"
 
         For iteration = 1 To itemCount
-            sItemNum = xXMLData.SelectSingleNode("/Project/Design/Catalog[" & iCatID & "]/Item[" & iID & "]/ChildID[" & iteration & "]").InnerText.ToString
-            sFECode = xXMLData.SelectSingleNode("/Project/Design/Catalog[" & iCatID & "]/Item[@ID='IDI-1-" & sItemNum & "']/ManufCode").InnerText.ToString
+            sItemNum = xXMLData.SelectSingleNode("/Project/Design/Catalog[" & iCatID & "]/Item[" & iID & "]/ChildID[" & iteration & "]").InnerText
+            sFECode = xXMLData.SelectSingleNode("/Project/Design/Catalog[" & iCatID & "]/Item[@ID='IDI-1-" & sItemNum & "']/ManufCode").InnerText
             If strLeft(sFECode, 2) = "FE" Then
                 GetFECode = Mid(sFECode, 4, 1)
             End If
@@ -400,7 +397,7 @@ Partial Public Class frmMain
         If IsNothing(NodeItem) Then
             GetItem = ""
         Else
-            GetItem = NodeItem.InnerText.ToString
+            GetItem = NodeItem.InnerText
         End If
 
     End Function
@@ -413,7 +410,7 @@ Partial Public Class frmMain
         If IsNothing(NodeItem) Then
             GetCatalogNodeData = ""
         Else
-            GetCatalogNodeData = NodeItem.InnerText.ToString
+            GetCatalogNodeData = NodeItem.InnerText
         End If
 
     End Function

@@ -45,11 +45,11 @@ Partial Public Class frmMain
         xOptDialog.Load(sDataPath & "\OptDialog.xml")
         ' The outer XML of the Standard options node is the request that is passed to GetData
         ' below.
-        strOptDialog = xOptDialog.SelectSingleNode("ReportOptions/Standard").OuterXml.ToString
+        strOptDialog = xOptDialog.SelectSingleNode("ReportOptions/Standard").OuterXml
         Log("[strOptDialog]: Load OK")
         xUnique = xOptDialog.SelectSingleNode("//UniqueID")
         ' The UniqueID is read from anywhere in the options document, not just under Standard.
-        strUniqueID = xUnique.InnerText.ToString
+        strUniqueID = xUnique.InnerText
         Log("[UNIQUEID]: " & strUniqueID)
         Log("[strReportPath]: " & sReportPath)
         Log("[strBinPath]: " & sBinPath)
@@ -73,10 +73,10 @@ Partial Public Class frmMain
 
         ' The raw quote is written to XMLData.xml in the report folder. Any write error is
         ' swallowed so that it never stops the form from loading.
-        If True Then 'Debug Mode
+        If bDebugON Then 'Debug Mode
             Try
                 objWriter = New IO.StreamWriter(sReportPath & "\XMLData.xml")
-                objWriter.Write(strXMLData.ToString)
+                objWriter.Write(strXMLData)
                 objWriter.Close()
                 objWriter.Dispose()
 
@@ -88,15 +88,15 @@ Partial Public Class frmMain
         End If
 
         ' These paths must exist in the quote XML. A missing node here fails the load.
-        sDesignName = xXMLData.SelectSingleNode("/Project/Design/Document/FileName").InnerText.ToString
-        txtFileName.Text = xXMLData.SelectSingleNode("/Project/Design/JobInfo/FileName").InnerText.ToString
+        sDesignName = xXMLData.SelectSingleNode("/Project/Design/Document/FileName").InnerText
+        txtFileName.Text = xXMLData.SelectSingleNode("/Project/Design/JobInfo/FileName").InnerText
 
         ' Only the first Price under Tax is used. When there is no tax entry, the field shows "0"
         ' rather than staying blank.
         If IsNothing(xXMLData.SelectSingleNode("/Project/Design/Pricing/GroupTotal/Tax/Price[1]/Percent")) Then
             txtTax.Text = "0"
         Else
-            txtTax.Text = xXMLData.SelectSingleNode("/Project/Design/Pricing/GroupTotal/Tax/Price[1]/Percent").InnerText.ToString
+            txtTax.Text = xXMLData.SelectSingleNode("/Project/Design/Pricing/GroupTotal/Tax/Price[1]/Percent").InnerText
         End If
 
         ' Makes sure the catalog path ends with a backslash before the catalog folder name is

@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.ComponentModel.ByteConverter
 Imports System.Net.Mail
 
 Partial Public Class frmMain
